@@ -37,11 +37,13 @@ Partial Public Class MsgDialog
     End Sub
 
     ''' <summary>
-    ''' Closing only hides the form, so the instance and its messages stay reusable.
+    ''' A user's close only hides the form, so the instance and its messages stay reusable.
     ''' </summary>
     Private Sub MsgDialog_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged

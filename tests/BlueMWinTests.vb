@@ -117,6 +117,10 @@ Public Class BlueMWinTests
             Assert.False(messages.Visible)
             form.Button_Wrn.PerformClick()
             Assert.True(messages.Visible)
+            ' Only a user's close is turned into hiding; a shutdown goes on.
+            Dim shutdown As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+            GetType(Form).GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(messages, {shutdown})
+            Assert.False(shutdown.Cancel)
         End Using
     End Sub
 
