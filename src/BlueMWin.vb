@@ -63,7 +63,7 @@ Public Class BlueMWin
     '-------------------------------------------------------------------------
     ' Handler Form laden
     '-------------------------------------------------------------------------
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BlueMWin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Flags
         Me.simulationRunning = False
